@@ -104,10 +104,9 @@ Public Class MainForm
         TabControl1.TabPages.Remove(TabPage3)
         TabControl1.TabPages.Remove(TabPage2)
 
-        If Not My.Application.CheckLicense(My.Settings.RegCode) Then
+        If My.Application.CheckLicense(My.Settings.RegCode) Then
             PurchaseMessageTextBox.Visible = False
             cmdPurchaseNow.Visible = False
-        Else
             lblLicensee.Text = My.Application.Decrypt(My.Settings.RegName)
             lblSerialNo.Text = My.Application.Decrypt(My.Settings.OrderID)
             lblLicense.Text = My.Application.Decrypt(My.Settings.RegCode)

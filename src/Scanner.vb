@@ -5,8 +5,11 @@ Public Class Scanner
     Sub New()
         MyBase.New()
 
-        ' This scanner registers one removal routine, added after the base constructor has run.
+        ' This scanner registers the four removal routines, added after the base constructor has run.
         Me.AntiGens.Add(New surabaya_W32_Pitin_B)
+        Me.AntiGens.Add(New Trojan_Neprodoor)
+        Me.AntiGens.Add(New W32_Downadup)
+        Me.AntiGens.Add(New W32_Mocon)
 
     End Sub
 

@@ -94,7 +94,7 @@ Public Class W32_Mocon
     End Sub
 
 
-    Function clean() As Boolean
+    Public Overrides Function clean() As Boolean
         Dim retVal As Boolean = True
         NewMessage("Cleaning " & Name & " from system.")
         SetProgressBar(0, 16)

@@ -129,7 +129,7 @@ Public Class surabaya_W32_Pitin_B
         UpdateProgress(4)
     End Sub
 
-    Public Function clean() As Boolean
+    Public Overrides Function clean() As Boolean
         Dim result As Boolean = True
 
         NewMessage("Cleaning " & Me.Name & " from system.")

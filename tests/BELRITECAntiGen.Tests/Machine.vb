@@ -1,0 +1,55 @@
+Imports System.IO
+Imports Microsoft.Win32
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base of the test classes: points Mono's machine registry and event log at temporary folders
+''' (the test command does the same for HOME, which holds the user's hive), and removes what a
+''' test seeds in the registry and at the root of / before and after it.
+''' </summary>
+Public MustInherit Class Machine
+    Implements IDisposable
+
+    Public Shared ReadOnly EventLogFolder As String = TempFolder()
+
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", TempFolder())
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & EventLogFolder)
+    End Sub
+
+    Protected Sub New()
+        Dispose()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE", False)
+        Registry.LocalMachine.DeleteSubKeyTree("SYSTEM", False)
+        Registry.ClassesRoot.DeleteSubKeyTree("scrfile", False)
+        For Each name As String In {"thumb.com", "Autorun.inf", "Autoexec.bat"}
+            File.Delete("/" & name)
+        Next
+    End Sub
+
+    Protected Const Winlogon As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon"
+
+    Protected Shared Sub Seed(ByVal KeyName As String, ByVal ValueName As String, ByVal Value As Object)
+        Registry.SetValue(KeyName, ValueName, Value)
+    End Sub
+
+    Protected Shared Function OpenMainForm() As MainForm
+        Dim form As New MainForm
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Protected Shared Function EventLogText() As String
+        Return String.Join(vbLf, Directory.GetFiles(EventLogFolder, "*", SearchOption.AllDirectories).Select(Function(f) File.ReadAllText(f)))
+    End Function
+
+    Private Shared Function TempFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+End Class
