@@ -26,7 +26,7 @@ Public Class LicenceTests
 
     <Fact>
     Public Sub CleanWithoutLicenceShowsTheLicenseTabAndCleansNothing()
-        Seed(Winlogon, "LegalNoticeCaption", "Owned")
+        Registry.SetValue(Winlogon, "LegalNoticeCaption", "Owned")
         File.WriteAllText("/thumb.com", "worm")
         Using form As MainForm = OpenMainForm()
             form.btnClean.PerformClick()

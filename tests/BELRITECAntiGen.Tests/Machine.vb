@@ -34,10 +34,6 @@ Public MustInherit Class Machine
 
     Protected Const Winlogon As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon"
 
-    Protected Shared Sub Seed(ByVal KeyName As String, ByVal ValueName As String, ByVal Value As Object)
-        Registry.SetValue(KeyName, ValueName, Value)
-    End Sub
-
     Protected Shared Function OpenMainForm() As MainForm
         Dim form As New MainForm
         form.Show()

@@ -10,7 +10,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub LoadChecksAndListsWhatItFinds()
-        Seed(Winlogon, "LegalNoticeCaption", "Owned")
+        Registry.SetValue(Winlogon, "LegalNoticeCaption", "Owned")
         Using form As MainForm = OpenMainForm()
             Dim item As ListViewItem = Assert.Single(form.DetectedListView.Items.Cast(Of ListViewItem)())
             Assert.Equal(PitinName, item.Text)
@@ -38,15 +38,15 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub CleanRepairsWhatTheReportedRoutineFound()
-        Seed(Winlogon, "LegalNoticeCaption", "Owned")
-        Seed(Winlogon, "LegalNoticeText", "by the worm")
+        Registry.SetValue(Winlogon, "LegalNoticeCaption", "Owned")
+        Registry.SetValue(Winlogon, "LegalNoticeText", "by the worm")
         For Each folder As String In {"Hidden\NOHIDDEN", "Hidden\SHOWALL", "HideFileExt"}
-            Seed("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\" & folder, "CheckedValue", 2)
+            Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\" & folder, "CheckedValue", 2)
         Next
         For Each name As String In {"InfoTip", "NeverShowExt", "TileInfo"}
-            Seed("HKEY_CLASSES_ROOT\scrfile", name, "worm")
+            Registry.SetValue("HKEY_CLASSES_ROOT\scrfile", name, "worm")
         Next
-        Seed("HKEY_CLASSES_ROOT\scrfile\shell\open\command", "", "thumb.com")
+        Registry.SetValue("HKEY_CLASSES_ROOT\scrfile\shell\open\command", "", "thumb.com")
         File.WriteAllText("/thumb.com", "worm")
         File.WriteAllText("/Autorun.inf", "[autorun]")
 
@@ -67,7 +67,7 @@ Public Class ScannerTests
     <Fact>
     Public Sub ThrowingRoutineIsLoggedAfterScanWhileTheOthersRun()
         ' A binary ServiceDll cannot be read as a path, so W32.Downadup's Scan throws.
-        Seed("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\netsvcs\Parameters", "ServiceDll", New Byte() {1, 2})
+        Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\netsvcs\Parameters", "ServiceDll", New Byte() {1, 2})
         Using form As MainForm = OpenMainForm()
             form.btnScan.PerformClick()
 
