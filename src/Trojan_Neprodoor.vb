@@ -6,8 +6,7 @@ Public Class Trojan_Neprodoor
 
 #Region "Class Variables"
     ''' <summary>
-    ''' Set only by Scan and never cleared, so Detected stays True for the life of this instance
-    ''' once a drive hit is found.
+    ''' Set by Scan when it finds this trojan on a drive or in memory; each Scan starts afresh.
     ''' </summary>
     Private mvarDetected As Boolean
 #End Region
@@ -49,7 +48,7 @@ Public Class Trojan_Neprodoor
 
         ' Each hive posts its own found or not-detected message, so a single call can show both.
         regKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
-        regValue = CType(regKey.GetValue("Reader_s", String.Empty), String)
+        regValue = CType(regKey.GetValue("Reader_s", String.Empty, RegistryValueOptions.DoNotExpandEnvironmentNames), String)
         ' An exact string match is required, so the data must read %UserProfile%\reader_s.exe
         ' character for character.
         If regValue.Length > 0 And regValue = "%UserProfile%\reader_s.exe" Then
@@ -68,6 +67,7 @@ Public Class Trojan_Neprodoor
         Dim d As DriveInfo
         Dim p As Process
 
+        mvarDetected = False
         ' The bar runs from 0 to 4, one step per phase below.
         SetProgressBar(0, 4)
 
@@ -80,7 +80,7 @@ Public Class Trojan_Neprodoor
                 mvarDetected = True
                 NewMessage("Found " & Me.Name & " on drive " & d.RootDirectory.ToString)
             End If
-            If File.Exists(d.RootDirectory.ToString & "thumb.*") Then
+            If d.IsReady AndAlso Directory.GetFiles(d.RootDirectory.ToString, "thumb.*").Length > 0 Then
                 mvarDetected = True
                 NewMessage("Found " & Me.Name & " on drive " & d.RootDirectory.ToString)
             End If
@@ -94,6 +94,7 @@ Public Class Trojan_Neprodoor
 
         ' Scan processes running in ram for "Adobe Online.com".
         For Each p In Process.GetProcessesByName("Adobe Online.com")
+            mvarDetected = True
             NewMessage("Found " & Me.Name & " on running in memory as Adobe Online.com")
         Next
 
@@ -101,6 +102,7 @@ Public Class Trojan_Neprodoor
 
         ' Scan processes running in ram for "Adobe update.com".
         For Each p In Process.GetProcessesByName("Adobe update.com")
+            mvarDetected = True
             NewMessage("Found " & Me.Name & " on running in memory as Adobe update.com")
         Next
 
@@ -143,7 +145,9 @@ Public Class Trojan_Neprodoor
             ' root.
             If File.Exists(d.RootDirectory.ToString & "thumb.com") Then
                 File.Delete(d.RootDirectory.ToString & "thumb.com")
-                File.Delete(d.RootDirectory.ToString & "thumb.*")
+                For Each thumbFile As String In Directory.GetFiles(d.RootDirectory.ToString, "thumb.*")
+                    File.Delete(thumbFile)
+                Next
                 File.Delete(d.RootDirectory.ToString & "Autorun.inf")
                 File.Delete(d.RootDirectory.ToString & "Autoexec.bat")
             End If
@@ -165,7 +169,7 @@ Public Class Trojan_Neprodoor
                 fiArr = di.GetFiles("*.scr")
                 For Each fri As FileInfo In fiArr
                     ' Matches are only reported; the deletions happen afterwards, by path.
-                    If CompareFiles(fri.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Or CompareFiles(fri.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe update.com") Then
+                    If CompareFiles(fri.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Or CompareFiles(fri.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
                         NewMessage(fri.FullName)
                     End If
                 Next
@@ -177,14 +181,14 @@ Public Class Trojan_Neprodoor
         '************************************************************************************************
         ' Then remove the copies copied to each users startup directory.
         UpdateProgress(4)
-        If File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Then
-            File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")
+        If File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Then
+            File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com"))
         End If
 
         UpdateProgress(5)
 
-        If File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com") Then
-            File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")
+        If File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
+            File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com"))
         End If
 
         UpdateProgress(6)
@@ -193,87 +197,92 @@ Public Class Trojan_Neprodoor
         ' Now lets fix the registry this worm corrupted.
         Dim regkey As RegistryKey
 
-        ' repair the registry key the worms embedded code in.
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+        ' repair the registry key the worms embedded code in. A key that is missing or can't be
+        ' written stops the repair, and clean returns False.
         Try
-            ' DeleteValue throws when the value is absent. SetValue is then skipped and result
-            ' becomes False.
-            regkey.DeleteValue("LegalNoticeCaption")
-            regkey.SetValue("LegalNoticeCaption", String.Empty)
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+            Try
+                ' A missing value is left as nothing to remove, and SetValue adds it back empty.
+                regkey.DeleteValue("LegalNoticeCaption", False)
+                regkey.SetValue("LegalNoticeCaption", String.Empty)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(7)
+
+            Try
+                regkey.DeleteValue("LegalNoticeText", False)
+                regkey.SetValue("LegalNoticeText", String.Empty)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(8)
+
+            ' Restore the explorer entries the worm hid.
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
+            regkey.SetValue("CheckedValue", 2)
+            regkey.SetValue("DefaultValue", 1)
+
+            UpdateProgress(9)
+
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
+            regkey.SetValue("CheckedValue", 1)
+            regkey.SetValue("DefaultValue", 1)
+
+            UpdateProgress(10)
+
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
+            regkey.SetValue("CheckedValue", 1)
+            regkey.SetValue("DefaultValue", 0)
+            regkey.SetValue("UncheckedValue", 0)
+
+            UpdateProgress(11)
+
+            ' Remove values set under the classes registry hive, This worm converted all known executable file types to screen savers so only
+            ' those values under the classes hive should need to be cleaned from the system.
+            regkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
+            ' An empty value name writes the key's default value.
+            regkey.SetValue("", "Screen Saver")
+            Try
+                regkey.DeleteValue("InfoTip", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(12)
+
+            Try
+                regkey.DeleteValue("NeverShowExt", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(13)
+
+            Try
+                regkey.DeleteValue("TileInfo", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(14)
+
+            ' Set the default to the default value for this inubstartup.
+            regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
+            ' The doubled quotes produce "%1" /S, so the file path stays one argument even with
+            ' spaces.
+            regkey.SetValue("", """%1"" /S")
         Catch ex As Exception
             result = False
-            MsgBox(ex.Message)
+            Exceptions.Add(ex)
         End Try
-
-        UpdateProgress(7)
-
-        Try
-            regkey.DeleteValue("LegalNoticeText")
-            regkey.SetValue("LegalNoticeText", String.Empty)
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(8)
-
-        ' Restore the explorer entries the worm hid.
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
-        regkey.SetValue("CheckedValue", 1)
-        regkey.SetValue("DefaultValue", 1)
-
-        UpdateProgress(9)
-
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
-        regkey.SetValue("CheckedValue", 1)
-        regkey.SetValue("DefaultValue", 1)
-
-        UpdateProgress(10)
-
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
-        regkey.SetValue("CheckedValue", 0)
-        regkey.SetValue("DefaultValue", 0)
-        regkey.SetValue("UncheckedValue", 0)
-
-        UpdateProgress(11)
-
-        ' Remove values set under the classes registry hive, This worm converted all known executable file types to screen savers so only
-        ' those values under the classes hive should need to be cleaned from the system.
-        regkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
-        ' An empty value name writes the key's default value.
-        regkey.SetValue("", "Screen Saver")
-        Try
-            regkey.DeleteValue("InfoTip")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(12)
-
-        Try
-            regkey.DeleteValue("NeverShowExt")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(13)
-
-        Try
-            regkey.DeleteValue("TileInfo")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(14)
-
-        ' Set the default to the default value for this inubstartup.
-        regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
-        ' The doubled quotes produce "%1" /S, so the file path stays one argument even with
-        ' spaces.
-        regkey.SetValue("", """%1"" /S")
 
         UpdateProgress(15)
 
@@ -289,44 +298,49 @@ Public Class Trojan_Neprodoor
             Return True
         End If
 
-        ' Initialize two FileStream objects.
-        Dim fsfile1 As New FileStream(filePathOne, FileMode.Open)
-        Dim fsfile2 As New FileStream(filePathTwo, FileMode.Open)
-        Dim i1 As Integer
-        Dim i2 As Integer
-
-        ' Check whether file lengths are different.
-        If fsfile1.Length <> fsfile2.Length Then
-            fsfile1.Close()
-            fsfile2.Close()
+        ' A missing file is no copy of the other.
+        If Not File.Exists(filePathOne) Or Not File.Exists(filePathTwo) Then
             Return False
         End If
 
-        ' Read the bytes from each file one at a time. If the bytes are
-        ' different, the files are different. ReadByte returns -1 if the
-        ' end of the stream is encountered.
-        Dim filesMatch As Boolean = True
-        Do
-            i1 = fsfile1.ReadByte()
-            i2 = fsfile2.ReadByte()
+        ' Initialize two FileStream objects; Using closes the first if the second can't be opened.
+        Using fsfile1 As New FileStream(filePathOne, FileMode.Open), fsfile2 As New FileStream(filePathTwo, FileMode.Open)
+            Dim i1 As Integer
+            Dim i2 As Integer
 
-            If i1 <> i2 Then
-                filesMatch = False
-                Exit Do
+            ' Check whether file lengths are different.
+            If fsfile1.Length <> fsfile2.Length Then
+                fsfile1.Close()
+                fsfile2.Close()
+                Return False
             End If
 
-            ' Lengths are already equal, so both streams return -1 on the same read and the loop
-            ' ends with filesMatch still True.
-            If i1 = -1 Then
-                ' Exit loop if ReadByte returns -1 on both streams.
-                Exit Do
-            End If
-        Loop
+            ' Read the bytes from each file one at a time. If the bytes are
+            ' different, the files are different. ReadByte returns -1 if the
+            ' end of the stream is encountered.
+            Dim filesMatch As Boolean = True
+            Do
+                i1 = fsfile1.ReadByte()
+                i2 = fsfile2.ReadByte()
 
-        ' cleanup
-        fsfile1.Close()
-        fsfile2.Close()
+                If i1 <> i2 Then
+                    filesMatch = False
+                    Exit Do
+                End If
 
-        Return filesMatch
+                ' Lengths are already equal, so both streams return -1 on the same read and the loop
+                ' ends with filesMatch still True.
+                If i1 = -1 Then
+                    ' Exit loop if ReadByte returns -1 on both streams.
+                    Exit Do
+                End If
+            Loop
+
+            ' cleanup
+            fsfile1.Close()
+            fsfile2.Close()
+
+            Return filesMatch
+        End Using
     End Function
 End Class

@@ -57,6 +57,7 @@ Public Class W32_Downadup
     ''' only the start and end messages appear.
     ''' </summary>
     Public Overrides Sub Scan()
+        mvarDetected = False
         SetProgressBar(0, 4)
         NewMessage("Scanning  for " & Name & " on system.")
 
@@ -97,8 +98,8 @@ Public Class W32_Downadup
         NewMessage("Scan for " & Name & " on system completed.")
     End Sub
     ''' <summary>
-    ''' Guarded registry steps set the result to False and show a box on failure. The unguarded
-    ''' steps throw out of this function instead.
+    ''' Guarded registry steps set the result to False and show a box on failure. A registry key
+    ''' that is missing or can't be written ends the registry repair with the result False.
     ''' </summary>
     Public Overrides Function clean() As Boolean
         Dim retVal As Boolean = True
@@ -148,8 +149,8 @@ Public Class W32_Downadup
                 For Each f In files
                     ' Matches are only reported, not deleted. Or evaluates both comparisons every
                     ' time.
-                    If (CompareFiles(f.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Or _
-                        CompareFiles(f.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
+                    If (CompareFiles(f.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Or _
+                        CompareFiles(f.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com"))) Then
                         NewMessage(f.FullName)
                     End If
                 Next
@@ -159,85 +160,92 @@ Public Class W32_Downadup
 
         Next
         UpdateProgress(4)
-        If System.IO.File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Then
-            System.IO.File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")
+        If System.IO.File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Then
+            System.IO.File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com"))
         End If
         UpdateProgress(5)
-        If System.IO.File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com") Then
-            System.IO.File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")
+        If System.IO.File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
+            System.IO.File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com"))
         End If
         UpdateProgress(6)
-        rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+        ' A key that is missing or can't be written stops the registry repair, and clean returns
+        ' False.
         Try
-            ' Deleting and then re-adding leaves the value present but empty. If the value is
-            ' absent, DeleteValue throws, SetValue is skipped and the result becomes False.
-            rkey.DeleteValue("LegalNoticeCaption")
-            rkey.SetValue("LegalNoticeCaption", String.Empty)
+            rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+            Try
+                ' Deleting and then re-adding leaves the value present but empty; a missing value is
+                ' left as nothing to remove.
+                rkey.DeleteValue("LegalNoticeCaption", False)
+                rkey.SetValue("LegalNoticeCaption", String.Empty)
+            Catch ex As Exception
+                retVal = False
+                MsgBox(ex.Message)
+            End Try
+            UpdateProgress(7)
+
+            Try
+                rkey.DeleteValue("LegalNoticeText", False)
+                rkey.SetValue("LegalNoticeText", String.Empty)
+            Catch ex As Exception
+                retVal = False
+                MsgBox(ex.Message)
+            End Try
+            UpdateProgress(8)
+
+
+            rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
+            ' These keys hold the values Explorer uses for its hidden-file and file-extension options.
+            rkey.SetValue("CheckedValue", 2)
+            rkey.SetValue("DefaultValue", 1)
+            UpdateProgress(9)
+
+            rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
+            rkey.SetValue("CheckedValue", 1)
+            rkey.SetValue("DefaultValue", 1)
+            UpdateProgress(10)
+
+            rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
+            rkey.SetValue("CheckedValue", 1)
+            rkey.SetValue("DefaultValue", 0)
+            rkey.SetValue("UncheckedValue", 0)
+            UpdateProgress(11)
+
+            rkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
+            ' The default value is the description Explorer shows for .scr files.
+            rkey.SetValue("", "Screen Saver")
+            ' Each value is deleted in its own Try, so a missing value does not stop the later
+            ' deletions.
+            Try
+                rkey.DeleteValue("InfoTip", False)
+            Catch ex As Exception
+                retVal = False
+                MsgBox(ex.Message)
+            End Try
+            UpdateProgress(12)
+
+            Try
+                rkey.DeleteValue("NeverShowExt", False)
+            Catch ex As Exception
+                retVal = False
+                MsgBox(ex.Message)
+            End Try
+            UpdateProgress(13)
+
+            Try
+                rkey.DeleteValue("TileInfo", False)
+            Catch ex As Exception
+                retVal = False
+                MsgBox(ex.Message)
+            End Try
+            UpdateProgress(14)
+
+            rkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
+            ' Resets the open command so a .scr file runs itself with /S.
+            rkey.SetValue("", """%1"" /S")
         Catch ex As Exception
             retVal = False
-            MsgBox(ex.Message)
+            Exceptions.Add(ex)
         End Try
-        UpdateProgress(7)
-
-        Try
-            rkey.DeleteValue("LegalNoticeText")
-            rkey.SetValue("LegalNoticeText", String.Empty)
-        Catch ex As Exception
-            retVal = False
-            MsgBox(ex.Message)
-        End Try
-        UpdateProgress(8)
-
-
-        rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
-        ' These keys hold the values Explorer uses for its hidden-file and file-extension options.
-        rkey.SetValue("CheckedValue", 1)
-        rkey.SetValue("DefaultValue", 1)
-        UpdateProgress(9)
-
-        rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
-        rkey.SetValue("CheckedValue", 1)
-        rkey.SetValue("DefaultValue", 1)
-        UpdateProgress(10)
-
-        rkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
-        rkey.SetValue("CheckedValue", 0)
-        rkey.SetValue("DefaultValue", 0)
-        rkey.SetValue("UncheckedValue", 0)
-        UpdateProgress(11)
-
-        rkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
-        ' The default value is the description Explorer shows for .scr files.
-        rkey.SetValue("", "Screen Saver")
-        ' Each value is deleted in its own Try, so a missing value does not stop the later
-        ' deletions.
-        Try
-            rkey.DeleteValue("InfoTip")
-        Catch ex As Exception
-            retVal = False
-            MsgBox(ex.Message)
-        End Try
-        UpdateProgress(12)
-
-        Try
-            rkey.DeleteValue("NeverShowExt")
-        Catch ex As Exception
-            retVal = False
-            MsgBox(ex.Message)
-        End Try
-        UpdateProgress(13)
-
-        Try
-            rkey.DeleteValue("TileInfo")
-        Catch ex As Exception
-            retVal = False
-            MsgBox(ex.Message)
-        End Try
-        UpdateProgress(14)
-
-        rkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
-        ' Resets the open command so a .scr file runs itself with /S.
-        rkey.SetValue("", """%1"" /S")
         UpdateProgress(15)
         Return retVal
     End Function
@@ -247,43 +255,45 @@ Public Class W32_Downadup
 
     ''' <summary>
     ''' Identical path strings return True without opening anything. Different lengths return False.
-    ''' Otherwise the files are compared byte by byte. FileMode.Open throws if either file is
-    ''' missing.
+    ''' A missing file returns False. Otherwise the files are compared byte by byte.
     ''' </summary>
     Private Function CompareFiles(ByVal filePathOne As String, ByVal filePathTwo As String) As Boolean
         If filePathOne = filePathTwo Then
             Return True
         End If
-
-        Dim fileOne As System.IO.FileStream = New System.IO.FileStream(filePathOne, System.IO.FileMode.Open)
-        Dim fileTwo As System.IO.FileStream = New System.IO.FileStream(filePathTwo, System.IO.FileMode.Open)
-
-        If fileOne.Length <> fileTwo.Length Then
-            fileOne.Close()
-            fileTwo.Close()
+        If Not System.IO.File.Exists(filePathOne) Or Not System.IO.File.Exists(filePathTwo) Then
             Return False
-        Else
-            Dim equal As Boolean = True
-            Dim index1 As Integer
-            Dim index2 As Integer
-            While True
-                index1 = fileOne.ReadByte()
-                index2 = fileTwo.ReadByte()
-                ' The lengths are equal, so both streams return -1 at the same read. Any earlier
-                ' difference is a mismatch.
-                If index1 <> index2 Then
-                    equal = False
-                    Exit While
-                End If
-                ' Reached end of file 
-                If index1 = -1 Then
-                    Exit While
-                End If
-            End While
-            fileOne.Close()
-            fileTwo.Close()
-            Return equal
         End If
+
+        ' Using closes the first file if the second can't be opened.
+        Using fileOne As New System.IO.FileStream(filePathOne, System.IO.FileMode.Open), fileTwo As New System.IO.FileStream(filePathTwo, System.IO.FileMode.Open)
+            If fileOne.Length <> fileTwo.Length Then
+                fileOne.Close()
+                fileTwo.Close()
+                Return False
+            Else
+                Dim equal As Boolean = True
+                Dim index1 As Integer
+                Dim index2 As Integer
+                While True
+                    index1 = fileOne.ReadByte()
+                    index2 = fileTwo.ReadByte()
+                    ' The lengths are equal, so both streams return -1 at the same read. Any earlier
+                    ' difference is a mismatch.
+                    If index1 <> index2 Then
+                        equal = False
+                        Exit While
+                    End If
+                    ' Reached end of file 
+                    If index1 = -1 Then
+                        Exit While
+                    End If
+                End While
+                fileOne.Close()
+                fileTwo.Close()
+                Return equal
+            End If
+        End Using
     End Function
 #End Region
 

@@ -66,6 +66,7 @@ Public Class W32_Mocon
     ''' Unlike check, this sets Detected on cssrs.exe alone and does not require autorun.inf.
     ''' </summary>
     Public Overrides Sub Scan()
+        mvarDetected = False
         SetProgressBar(0, 3)
 
         Dim d As DriveInfo
@@ -119,7 +120,7 @@ Public Class W32_Mocon
         UpdateProgress(2)
         rkey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
         Try
-            rkey.DeleteValue("Verificador do sistema")
+            rkey.DeleteValue("Verificador do sistema", False)
         Catch ex As Exception
             retVal = False
             MsgBox(ex.Message)

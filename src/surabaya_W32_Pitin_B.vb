@@ -70,7 +70,7 @@ Public Class surabaya_W32_Pitin_B
                     NewMessage("Found " & Me.Name)
                 End If
 
-                If File.Exists(drive.RootDirectory.ToString & "thumb.*") Then
+                If drive.IsReady AndAlso Directory.GetFiles(drive.RootDirectory.ToString, "thumb.*").Length > 0 Then
                     Exists = True
                     NewMessage("Found " & Me.Name)
                 End If
@@ -87,6 +87,7 @@ Public Class surabaya_W32_Pitin_B
         Dim d As DriveInfo
         Dim p As Process
 
+        mvarDetected = False
         ' The bar runs from 0 to 4 and the four UpdateProgress calls below fill it in order.
         SetProgressBar(0, 4)
 
@@ -99,7 +100,7 @@ Public Class surabaya_W32_Pitin_B
                 mvarDetected = True
                 NewMessage("Found " & Me.Name & " on drive " & d.RootDirectory.ToString)
             End If
-            If File.Exists(d.RootDirectory.ToString & "thumb.*") Then
+            If d.IsReady AndAlso Directory.GetFiles(d.RootDirectory.ToString, "thumb.*").Length > 0 Then
                 mvarDetected = True
                 NewMessage("Found " & Me.Name & " on drive " & d.RootDirectory.ToString)
             End If
@@ -113,6 +114,7 @@ Public Class surabaya_W32_Pitin_B
 
         ' Scan processes running in ram for "Adobe Online.com".
         For Each p In Process.GetProcessesByName("Adobe Online.com")
+            mvarDetected = True
             NewMessage("Found " & Me.Name & " on running in memory as Adobe Online.com")
         Next
 
@@ -120,6 +122,7 @@ Public Class surabaya_W32_Pitin_B
 
         ' Scan processes running in ram for "Adobe update.com".
         For Each p In Process.GetProcessesByName("Adobe update.com")
+            mvarDetected = True
             NewMessage("Found " & Me.Name & " on running in memory as Adobe update.com")
         Next
 
@@ -163,7 +166,9 @@ Public Class surabaya_W32_Pitin_B
                 ' File.Delete does nothing when the named file does not exist, so these calls need
                 ' no separate existence check.
                 File.Delete(d.RootDirectory.ToString & "thumb.com")
-                File.Delete(d.RootDirectory.ToString & "thumb.*")
+                For Each thumbFile As String In Directory.GetFiles(d.RootDirectory.ToString, "thumb.*")
+                    File.Delete(thumbFile)
+                Next
                 File.Delete(d.RootDirectory.ToString & "Autorun.inf")
                 File.Delete(d.RootDirectory.ToString & "Autoexec.bat")
             End If
@@ -187,7 +192,7 @@ Public Class surabaya_W32_Pitin_B
                 For Each fri As FileInfo In fiArr
                     ' Or evaluates both comparisons even when the first is True. Matching files
                     ' are only reported here, not deleted.
-                    If CompareFiles(fri.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Or CompareFiles(fri.FullName, "%UserProfile%\Start Menu\Programs\Startup\Adobe update.com") Then
+                    If CompareFiles(fri.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Or CompareFiles(fri.FullName, Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
                         NewMessage(fri.FullName)
                     End If
                 Next
@@ -199,14 +204,14 @@ Public Class surabaya_W32_Pitin_B
         '************************************************************************************************
         ' Then remove the copies copied to each users startup directory.
         UpdateProgress(4)
-        If File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com") Then
-            File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")
+        If File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com")) Then
+            File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe Online.com"))
         End If
 
         UpdateProgress(5)
 
-        If File.Exists("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com") Then
-            File.Delete("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")
+        If File.Exists(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com")) Then
+            File.Delete(Environment.ExpandEnvironmentVariables("%UserProfile%\Start Menu\Programs\Startup\Adobe update.com"))
         End If
 
         UpdateProgress(6)
@@ -215,89 +220,92 @@ Public Class surabaya_W32_Pitin_B
         ' Now lets fix the registry this worm corrupted.
         Dim regkey As RegistryKey
 
-        ' repair the registry key the worms embedded code in.
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+        ' repair the registry key the worms embedded code in. A key that is missing or can't be
+        ' written stops the repair, and clean returns False.
         Try
-            ' DeleteValue throws when the value is missing. In that case SetValue is skipped and
-            ' the clean reports False, even though there was nothing to remove.
-            regkey.DeleteValue("LegalNoticeCaption")
-            regkey.SetValue("LegalNoticeCaption", String.Empty)
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
+            Try
+                ' A missing value is left as nothing to remove, and SetValue adds it back empty.
+                regkey.DeleteValue("LegalNoticeCaption", False)
+                regkey.SetValue("LegalNoticeCaption", String.Empty)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(7)
+
+            Try
+                regkey.DeleteValue("LegalNoticeText", False)
+                regkey.SetValue("LegalNoticeText", String.Empty)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(8)
+
+            ' Restore the explorer entries the worm hid.
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
+            regkey.SetValue("CheckedValue", 2)
+            regkey.SetValue("DefaultValue", 1)
+
+            UpdateProgress(9)
+
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
+            regkey.SetValue("CheckedValue", 1)
+            regkey.SetValue("DefaultValue", 1)
+
+            UpdateProgress(10)
+
+            regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
+            regkey.SetValue("CheckedValue", 1)
+            regkey.SetValue("DefaultValue", 0)
+            regkey.SetValue("UncheckedValue", 0)
+
+            UpdateProgress(11)
+
+            ' Remove values set under the classes registry hive, This worm converted all known executable file types to screen savers so only
+            ' those values under the classes hive should need to be cleaned from the system.
+            regkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
+            ' An empty value name sets the key's default value.
+            regkey.SetValue("", "Screen Saver")
+            Try
+                regkey.DeleteValue("InfoTip", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(12)
+
+            Try
+                regkey.DeleteValue("NeverShowExt", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(13)
+
+            Try
+                regkey.DeleteValue("TileInfo", False)
+            Catch ex As Exception
+                result = False
+                MsgBox(ex.Message)
+            End Try
+
+            UpdateProgress(14)
+
+            ' Set the default to the default value for this inubstartup.
+            regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
+            ' In VB the doubled quotes give the text "%1" /S, which keeps a path containing spaces as
+            ' one argument.
+            regkey.SetValue("", """%1"" /S")
         Catch ex As Exception
             result = False
-            MsgBox(ex.Message)
+            Exceptions.Add(ex)
         End Try
-
-        UpdateProgress(7)
-
-        Try
-            regkey.DeleteValue("LegalNoticeText")
-            regkey.SetValue("LegalNoticeText", String.Empty)
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(8)
-
-        ' Restore the explorer entries the worm hid.
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\NOHIDDEN", True)
-        ' These registry writes are outside any Try, so a missing key or lack of write access ends
-        ' clean with an exception instead of returning False.
-        regkey.SetValue("CheckedValue", 1)
-        regkey.SetValue("DefaultValue", 1)
-
-        UpdateProgress(9)
-
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\Hidden\SHOWALL", True)
-        regkey.SetValue("CheckedValue", 1)
-        regkey.SetValue("DefaultValue", 1)
-
-        UpdateProgress(10)
-
-        regkey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\HideFileExt", True)
-        regkey.SetValue("CheckedValue", 0)
-        regkey.SetValue("DefaultValue", 0)
-        regkey.SetValue("UncheckedValue", 0)
-
-        UpdateProgress(11)
-
-        ' Remove values set under the classes registry hive, This worm converted all known executable file types to screen savers so only
-        ' those values under the classes hive should need to be cleaned from the system.
-        regkey = Registry.ClassesRoot.OpenSubKey("scrfile", True)
-        ' An empty value name sets the key's default value.
-        regkey.SetValue("", "Screen Saver")
-        Try
-            regkey.DeleteValue("InfoTip")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(12)
-
-        Try
-            regkey.DeleteValue("NeverShowExt")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(13)
-
-        Try
-            regkey.DeleteValue("TileInfo")
-        Catch ex As Exception
-            result = False
-            MsgBox(ex.Message)
-        End Try
-
-        UpdateProgress(14)
-
-        ' Set the default to the default value for this inubstartup.
-        regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
-        ' In VB the doubled quotes give the text "%1" /S, which keeps a path containing spaces as
-        ' one argument.
-        regkey.SetValue("", """%1"" /S")
 
         UpdateProgress(15)
 
@@ -313,45 +321,50 @@ Public Class surabaya_W32_Pitin_B
             Return True
         End If
 
-        ' Initialize two FileStream objects.
-        Dim fsfile1 As New FileStream(filePathOne, FileMode.Open)
-        Dim fsfile2 As New FileStream(filePathTwo, FileMode.Open)
-        Dim i1 As Integer
-        Dim i2 As Integer
-
-        ' Check whether file lengths are different.
-        If fsfile1.Length <> fsfile2.Length Then
-            fsfile1.Close()
-            fsfile2.Close()
+        ' A missing file is no copy of the other.
+        If Not File.Exists(filePathOne) Or Not File.Exists(filePathTwo) Then
             Return False
         End If
 
-        ' Read the bytes from each file one at a time. If the bytes are
-        ' different, the files are different. ReadByte returns -1 if the
-        ' end of the stream is encountered.
-        Dim filesMatch As Boolean = True
-        Do
-            i1 = fsfile1.ReadByte()
-            i2 = fsfile2.ReadByte()
+        ' Initialize two FileStream objects; Using closes the first if the second can't be opened.
+        Using fsfile1 As New FileStream(filePathOne, FileMode.Open), fsfile2 As New FileStream(filePathTwo, FileMode.Open)
+            Dim i1 As Integer
+            Dim i2 As Integer
 
-            If i1 <> i2 Then
-                filesMatch = False
-                Exit Do
+            ' Check whether file lengths are different.
+            If fsfile1.Length <> fsfile2.Length Then
+                fsfile1.Close()
+                fsfile2.Close()
+                Return False
             End If
 
-            ' With equal lengths both streams reach -1 on the same read. For example, two 3-byte
-            ' files match after three equal reads, and the fourth read returns -1 from both.
-            If i1 = -1 Then
-                ' Exit loop if ReadByte returns -1 on both streams.
-                Exit Do
-            End If
-        Loop
+            ' Read the bytes from each file one at a time. If the bytes are
+            ' different, the files are different. ReadByte returns -1 if the
+            ' end of the stream is encountered.
+            Dim filesMatch As Boolean = True
+            Do
+                i1 = fsfile1.ReadByte()
+                i2 = fsfile2.ReadByte()
 
-        ' cleanup
-        fsfile1.Close()
-        fsfile2.Close()
+                If i1 <> i2 Then
+                    filesMatch = False
+                    Exit Do
+                End If
 
-        Return filesMatch
+                ' With equal lengths both streams reach -1 on the same read. For example, two 3-byte
+                ' files match after three equal reads, and the fourth read returns -1 from both.
+                If i1 = -1 Then
+                    ' Exit loop if ReadByte returns -1 on both streams.
+                    Exit Do
+                End If
+            Loop
+
+            ' cleanup
+            fsfile1.Close()
+            fsfile2.Close()
+
+            Return filesMatch
+        End Using
     End Function
 #End Region
 

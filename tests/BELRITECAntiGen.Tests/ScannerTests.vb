@@ -16,6 +16,16 @@ Public Class ScannerTests
             Assert.Equal(PitinName, item.Text)
             Assert.IsType(Of surabaya_W32_Pitin_B)(item.Tag)
         End Using
+
+        ' A copy of the worm under another extension, and the trojan's Run value kept as an
+        ' expandable string.
+        Registry.SetValue(Winlogon, "LegalNoticeCaption", "")
+        Registry.SetValue("HKEY_LOCAL_MACHINE\" & Run, "Other", "")
+        Registry.SetValue("HKEY_CURRENT_USER\" & Run, "Reader_s", "%UserProfile%\reader_s.exe", RegistryValueKind.ExpandString)
+        File.WriteAllText("/thumb.exe", "worm")
+        Using form As MainForm = OpenMainForm()
+            Assert.Equal({PitinName, "Trojan.Neprodoor"}, form.DetectedListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+        End Using
     End Sub
 
     <Fact>
@@ -37,16 +47,35 @@ Public Class ScannerTests
     End Sub
 
     <Fact>
+    Public Sub ScanFindsRunningWormsAndCopiesUnderOtherExtensions()
+        Dim reported As New List(Of String)
+        Dim scan = Sub()
+                       Dim scanner As New Scanner
+                       AddHandler scanner.Detected, Sub(ByRef AntiGen As IAntiGen, Mode As ScannerMode) reported.Add(AntiGen.Name)
+                       scanner.Scan()
+                   End Sub
+
+        ' Mono names a process after its file less the last extension: this one is "Adobe Online.com".
+        Dim worm As String = Path.Combine(TempFolder(), "Adobe Online.com.exe")
+        File.Copy("/bin/sleep", worm)
+        Using running As Process = Process.Start(New ProcessStartInfo(worm, "60") With {.UseShellExecute = False})
+            Try
+                scan()
+            Finally
+                running.Kill()
+            End Try
+        End Using
+        Assert.Equal({PitinName, "Trojan.Neprodoor"}, reported)
+
+        reported.Clear()
+        File.WriteAllText("/thumb.exe", "worm")
+        scan()
+        Assert.Equal({PitinName, "Trojan.Neprodoor"}, reported)
+    End Sub
+
+    <Fact>
     Public Sub CleanRepairsWhatTheReportedRoutineFound()
-        Registry.SetValue(Winlogon, "LegalNoticeCaption", "Owned")
-        Registry.SetValue(Winlogon, "LegalNoticeText", "by the worm")
-        For Each folder As String In {"Hidden\NOHIDDEN", "Hidden\SHOWALL", "HideFileExt"}
-            Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder\" & folder, "CheckedValue", 2)
-        Next
-        For Each name As String In {"InfoTip", "NeverShowExt", "TileInfo"}
-            Registry.SetValue("HKEY_CLASSES_ROOT\scrfile", name, "worm")
-        Next
-        Registry.SetValue("HKEY_CLASSES_ROOT\scrfile\shell\open\command", "", "thumb.com")
+        SeedInfectedRegistry()
         File.WriteAllText("/thumb.com", "worm")
         File.WriteAllText("/Autorun.inf", "[autorun]")
 
@@ -62,6 +91,30 @@ Public Class ScannerTests
         Assert.Equal("", Registry.GetValue(Winlogon, "LegalNoticeCaption", Nothing))
         Assert.Equal("", Registry.GetValue(Winlogon, "LegalNoticeText", Nothing))
         Assert.Equal({""}, Registry.ClassesRoot.OpenSubKey("scrfile").GetValueNames())
+    End Sub
+
+    <Fact>
+    Public Sub EachCleanRemovesCopiesAndStartupCopiesAndStopsWhereAKeyIsMissing()
+        Dim startup As String = Environment.GetEnvironmentVariable("UserProfile") & "\Start Menu\Programs\Startup\"
+        Dim removed As String() = {"/thumb.com", "/thumb.exe", startup & "Adobe Online.com", startup & "Adobe update.com"}
+        For Each routine As AntiGenBase In {New surabaya_W32_Pitin_B, New Trojan_Neprodoor, New W32_Downadup}
+            SeedInfectedRegistry()
+            For Each name As String In removed.Append("/copy.scr")
+                File.WriteAllText(name, "worm")
+            Next
+            Dim messages As New List(Of String)
+            AddHandler routine.NewStatusMessage, AddressOf messages.Add
+
+            Assert.True(routine.clean(), routine.Name)
+            Assert.Empty(routine.Exceptions)
+            ' A screen saver at a drive root that is a copy of the startup file is reported.
+            Assert.Contains("/copy.scr", messages)
+            Assert.All(removed, Sub(name) Assert.False(File.Exists(name), name))
+
+            Registry.LocalMachine.DeleteSubKeyTree(Explorer, False)
+            Assert.False(routine.clean(), routine.Name)
+            Assert.IsType(Of NullReferenceException)(Assert.Single(routine.Exceptions))
+        Next
     End Sub
 
     <Fact>
