@@ -25,8 +25,7 @@ Public Class MainForm
     End Sub
 
     Public Sub ModeChanged(ByVal Mode As ScannerMode) Handles myScanner.ModeChanged
-        ' The count is taken from the list view, so it includes every item added since the form
-        ' opened, not only this scan.
+        ' The count is taken from the list view, which holds what the last check or scan found.
         lblActiveThreats.Text = "Active Threats: " & DetectedListView.Items.Count.ToString
 
         If (DetectedListView.Items.Count > 0) Then
@@ -39,6 +38,7 @@ Public Class MainForm
     'AntiGen
     Private Sub Scan()
         ListBox1.Items.Clear()
+        DetectedListView.Items.Clear()
         ' Status messages are appended by NewMessage, so the box is cleared here to show only this
         ' scan's messages.
         txtSecurityStatus.Text = String.Empty
@@ -78,6 +78,7 @@ Public Class MainForm
         ' The conversion throws OverflowException if the total exceeds Integer.MaxValue.
         StatusProgressBar.Maximum = CType(totalProcesses, Integer)
         StatusProgressBar.Step = 1
+        StatusProgressBar.Value = StatusProgressBar.Minimum
     End Sub
 
     Public Sub UpdateProgress(ByVal Counter As Long) Handles myScanner.Progress
@@ -179,6 +180,8 @@ Public Class MainForm
             Return True
         Catch Ex As Exception
             Return False
+        Finally
+            objEventLog.Dispose()
         End Try
     End Function
 

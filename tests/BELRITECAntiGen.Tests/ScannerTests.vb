@@ -43,6 +43,15 @@ Public Class ScannerTests
 
             form.btnViewThreats.PerformClick()
             Assert.Same(form.DetectedTabPage, form.TabControl1.SelectedTab)
+
+            ' Each scan lists what it finds afresh.
+            form.TabControl1.SelectedTab = form.TabPage1
+            form.btnScan.PerformClick()
+            Assert.Equal("Active Threats: 2", form.lblActiveThreats.Text)
+            File.Delete("/thumb.com")
+            form.btnScan.PerformClick()
+            Assert.Empty(form.DetectedListView.Items)
+            Assert.Equal("Active Threats: 0", form.lblActiveThreats.Text)
         End Using
     End Sub
 
