@@ -8,7 +8,7 @@ Public MustInherit Class AntiGenBase
     Private mvarExceptions As New List(Of Exception)
 
     Public Event NewStatusMessage(ByVal Message As String) Implements IAntiGen.NewStatusMessage
-    Public Event SetProgress(ByVal Start As Long, ByVal totalProcesses As Long) Implements IAntiGen.SetProgress
+    Public Event SetProgress(ByVal Start As Long, ByVal totalSteps As Long) Implements IAntiGen.SetProgress
     Public Event Progress(ByVal Counter As Long) Implements IAntiGen.Progress
 
     Public MustOverride ReadOnly Property Name() As String Implements IAntiGen.Name
@@ -28,8 +28,8 @@ Public MustInherit Class AntiGenBase
         RaiseEvent NewStatusMessage(Message)
     End Sub
 
-    Protected Sub SetProgressBar(ByVal Start As Long, ByVal totalProcesses As Long)
-        RaiseEvent SetProgress(Start, totalProcesses)
+    Protected Sub SetProgressBar(ByVal Start As Long, ByVal totalSteps As Long)
+        RaiseEvent SetProgress(Start, totalSteps)
     End Sub
 
     Protected Sub UpdateProgress(ByVal Counter As Long)

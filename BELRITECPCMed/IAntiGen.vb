@@ -12,6 +12,6 @@ Public Interface IAntiGen
     Function clean() As Boolean
 
     Event NewStatusMessage(ByVal Message As String)
-    Event SetProgress(ByVal Start As Long, ByVal totalProcesses As Long)
+    Event SetProgress(ByVal Start As Long, ByVal totalSteps As Long)
     Event Progress(ByVal Counter As Long)
 End Interface

@@ -12,7 +12,7 @@ Public Class ScannerBase
     Public Event Detected(ByRef AntiGen As IAntiGen, ByVal Mode As ScannerMode)
     Public Event ModeChanged(ByVal Mode As ScannerMode)
     Public Event NewStatusMessage(ByVal Message As String)
-    Public Event SetProgress(ByVal Start As Long, ByVal totalProcesses As Long)
+    Public Event SetProgress(ByVal Start As Long, ByVal totalSteps As Long)
     Public Event Progress(ByVal Counter As Long)
 
     Public ReadOnly Property AntiGens() As List(Of IAntiGen)
@@ -80,8 +80,8 @@ Public Class ScannerBase
         RaiseEvent NewStatusMessage(Message)
     End Sub
 
-    Private Sub OnSetProgress(ByVal Start As Long, ByVal totalProcesses As Long)
-        RaiseEvent SetProgress(Start, totalProcesses)
+    Private Sub OnSetProgress(ByVal Start As Long, ByVal totalSteps As Long)
+        RaiseEvent SetProgress(Start, totalSteps)
     End Sub
 
     Private Sub OnProgress(ByVal Counter As Long)

@@ -73,10 +73,10 @@ Public Class MainForm
         txtSecurityStatus.Text = txtSecurityStatus.Text + Message + vbNewLine
     End Sub
 
-    Public Sub SetProgressBar(ByVal Start As Long, ByVal totalProcesses As Long) Handles myScanner.SetProgress
+    Public Sub SetProgressBar(ByVal Start As Long, ByVal totalSteps As Long) Handles myScanner.SetProgress
         StatusProgressBar.Minimum = 1
         ' The conversion throws OverflowException if the total exceeds Integer.MaxValue.
-        StatusProgressBar.Maximum = CType(totalProcesses, Integer)
+        StatusProgressBar.Maximum = CType(totalSteps, Integer)
         StatusProgressBar.Step = 1
         StatusProgressBar.Value = StatusProgressBar.Minimum
     End Sub
