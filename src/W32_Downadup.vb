@@ -33,16 +33,16 @@ Public Class W32_Downadup
     ''' </summary>
     Public Overrides Function check() As Boolean
         Dim infected As Boolean = False
-        Dim tmp As String
+        Dim serviceDll As String
         Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\netsvcs\Parameters", False)
         If (Not rkey Is Nothing) Then
             ' The String.Empty default covers a missing value, so the length test below sees an
             ' empty string rather than Nothing.
-            tmp = rkey.GetValue("ServiceDll", String.Empty)
+            serviceDll = rkey.GetValue("ServiceDll", String.Empty)
         Else
-            tmp = String.Empty
+            serviceDll = String.Empty
         End If
-        If tmp.Length > 0 Then
+        If serviceDll.Length > 0 Then
             infected = True
             NewMessage("Found " & Name)
         Else
@@ -63,14 +63,14 @@ Public Class W32_Downadup
 
         ' Scan Registry for service dll
         Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\netsvcs\Parameters", False)
-        Dim tmp As String = String.Empty
+        Dim serviceDll As String = String.Empty
 
         If (Not rkey Is Nothing) Then
-            tmp = rkey.GetValue("ServiceDll", String.Empty)
-            NewMessage("Scanning " & tmp & " for " & Name)
-            If System.IO.File.Exists(tmp) Then
+            serviceDll = rkey.GetValue("ServiceDll", String.Empty)
+            NewMessage("Scanning " & serviceDll & " for " & Name)
+            If System.IO.File.Exists(serviceDll) Then
                 mvarDetected = True
-                NewMessage("Found " & Name & " on drive at " & tmp)
+                NewMessage("Found " & Name & " on drive at " & serviceDll)
             End If
             UpdateProgress(1)
 
@@ -85,8 +85,8 @@ Public Class W32_Downadup
             UpdateProgress(2)
 
             ' Scan for processs spawned from drop file
-            Dim a() As String = tmp.Split("\")
-            paArr = Process.GetProcessesByName(a(a.Length - 1))
+            Dim pathParts() As String = serviceDll.Split("\")
+            paArr = Process.GetProcessesByName(pathParts(pathParts.Length - 1))
             For Each pa In paArr
                 NewMessage("Found " & Name & " on running in memory as Adobe Online.com")
             Next
@@ -105,19 +105,19 @@ Public Class W32_Downadup
         Dim retVal As Boolean = True
         NewMessage("Cleaning " & Name & " from system.")
         SetProgressBar(0, 16)
-        Dim pa As Process() = Process.GetProcessesByName("Adobe Online.com")
+        Dim paArr As Process() = Process.GetProcessesByName("Adobe Online.com")
         Dim rkey As Microsoft.Win32.RegistryKey
-        Dim i As Process
+        Dim pa As Process
         ' Processes are stopped before any file deletion, because Windows will not delete the file
         ' of a running executable.
-        For Each i In pa
-            i.Kill()
+        For Each pa In paArr
+            pa.Kill()
         Next
 
         UpdateProgress(1)
-        pa = Process.GetProcessesByName("Adobe update.com")
-        For Each i In pa
-            i.Kill()
+        paArr = Process.GetProcessesByName("Adobe update.com")
+        For Each pa In paArr
+            pa.Kill()
         Next
 
         UpdateProgress(2)
@@ -273,19 +273,19 @@ Public Class W32_Downadup
                 Return False
             Else
                 Dim equal As Boolean = True
-                Dim index1 As Integer
-                Dim index2 As Integer
+                Dim byteOne As Integer
+                Dim byteTwo As Integer
                 While True
-                    index1 = fileOne.ReadByte()
-                    index2 = fileTwo.ReadByte()
+                    byteOne = fileOne.ReadByte()
+                    byteTwo = fileTwo.ReadByte()
                     ' The lengths are equal, so both streams return -1 at the same read. Any earlier
                     ' difference is a mismatch.
-                    If index1 <> index2 Then
+                    If byteOne <> byteTwo Then
                         equal = False
                         Exit While
                     End If
                     ' Reached end of file 
-                    If index1 = -1 Then
+                    If byteOne = -1 Then
                         Exit While
                     End If
                 End While

@@ -33,14 +33,14 @@ Public Class W32_Mocon
     ''' </summary>
     Public Overrides Function check() As Boolean
         Dim infected As Boolean = False
-        Dim tmp As String
+        Dim runValue As String
         Dim drive As DriveInfo
 
         'Scan Registry
         Dim rkey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
         If (Not rkey Is Nothing) Then
-            tmp = rkey.GetValue("Verificador do sistema", String.Empty)
-            If tmp.Length > 0 Then
+            runValue = rkey.GetValue("Verificador do sistema", String.Empty)
+            If runValue.Length > 0 Then
                 infected = True
                 NewMessage("Found " & Name)
             Else
@@ -99,12 +99,12 @@ Public Class W32_Mocon
         Dim retVal As Boolean = True
         NewMessage("Cleaning " & Name & " from system.")
         SetProgressBar(0, 16)
-        Dim pa As Process() = Process.GetProcessesByName("cssrs")
+        Dim paArr As Process() = Process.GetProcessesByName("cssrs")
         Dim rkey As Microsoft.Win32.RegistryKey
-        Dim i As Process
+        Dim pa As Process
         ' The process is stopped first so that cssrs.exe can be deleted.
-        For Each i In pa
-            i.Kill()
+        For Each pa In paArr
+            pa.Kill()
         Next
 
         UpdateProgress(1)
@@ -162,17 +162,17 @@ Public Class W32_Mocon
             Return False
         Else
             Dim equal As Boolean = True
-            Dim index1 As Integer
-            Dim index2 As Integer
+            Dim byteOne As Integer
+            Dim byteTwo As Integer
             While True
-                index1 = fileOne.ReadByte()
-                index2 = fileTwo.ReadByte()
-                If index1 <> index2 Then
+                byteOne = fileOne.ReadByte()
+                byteTwo = fileTwo.ReadByte()
+                If byteOne <> byteTwo Then
                     equal = False
                     Exit While
                 End If
                 ' Reached end of file 
-                If index1 = -1 Then
+                If byteOne = -1 Then
                     Exit While
                 End If
             End While
