@@ -274,7 +274,7 @@ Public Class Trojan_Neprodoor
 
             UpdateProgress(14)
 
-            ' Set the default to the default value for this inubstartup.
+            ' Set the open command of screen savers back to its default.
             regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
             ' The doubled quotes produce "%1" /S, so the file path stays one argument even with
             ' spaces.

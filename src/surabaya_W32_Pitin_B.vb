@@ -297,7 +297,7 @@ Public Class surabaya_W32_Pitin_B
 
             UpdateProgress(14)
 
-            ' Set the default to the default value for this inubstartup.
+            ' Set the open command of screen savers back to its default.
             regkey = Registry.ClassesRoot.OpenSubKey("scrfile\shell\open\command", True)
             ' In VB the doubled quotes give the text "%1" /S, which keeps a path containing spaces as
             ' one argument.
